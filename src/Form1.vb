@@ -118,7 +118,6 @@ Public Class Form1
         Next
     End Sub
     Private Sub performUpdate()
-        Dim rutaPrograma As String = localSettings.rutaPrograma
         Dim rutaNueva As String = localSettings.rutaPrograma & "etseguridadStarter.exe"
 
         ' If the file is locked, the exception reaches the catch in startUpdate and the later
