@@ -67,24 +67,21 @@ Public Class Form1
                 stopAllPrograms()
 
                 'Actualiza la interfaz
-                Dim step1Update As New step1CallBack(AddressOf Me.step1interfaceUpdate)
                 ' Controls may only be touched on the UI thread. Invoke runs the update there and
                 ' blocks until it finishes, so the steps stay in order.
-                Me.Invoke(step1Update)
+                Me.Invoke(New step1CallBack(AddressOf Me.step1interfaceUpdate))
 
                 'Paso 2: Reemplaza el programa por la versión incluida en el actualizador
                 performUpdate()
 
                 'Actualiza la interfaz
-                Dim step2Update As New step2CallBack(AddressOf Me.step2interfaceUpdate)
-                Me.Invoke(step2Update)
+                Me.Invoke(New step2CallBack(AddressOf Me.step2interfaceUpdate))
 
                 'Paso 3) Reinicia los programas
                 restartAllPrograms()
 
                 'Actualiza la interfaz
-                Dim step3Update As New step3CallBack(AddressOf Me.step3interfaceUpdate)
-                Me.Invoke(step3Update)
+                Me.Invoke(New step3CallBack(AddressOf Me.step3interfaceUpdate))
 
             Catch ex As Exception
                 ' Any failure in any step ends here. Environment.Exit stops the whole process,
@@ -125,8 +122,7 @@ Public Class Form1
         System.IO.File.Delete(rutaNueva)
         System.Threading.Thread.Sleep(1000)
 
-        Dim programaNuevo = My.Resources.etseguridadStarter
-        System.IO.File.WriteAllBytes(rutaNueva, programaNuevo)
+        System.IO.File.WriteAllBytes(rutaNueva, My.Resources.etseguridadStarter)
         System.Threading.Thread.Sleep(2000)
     End Sub
     Private Sub stopAllPrograms()
